@@ -473,10 +473,10 @@ Public Class Form1
         Dim pwiFiles() As String
         Dim i, filename, j As Object
         If Sprache = 0 Then
-            j = "my documents\anrufe"
+            j = "my documents/anrufe"
         End If
         If Sprache = 1 Then
-            j = "my documents\calls"
+            j = "my documents/calls"
         End If
         ListView3.Items.Clear()
         Me.Refresh()
@@ -527,10 +527,10 @@ Public Class Form1
         End If
 
         If Sprache = 0 Then
-            f = "my documents\anrufe\"
+            f = "my documents/anrufe/"
         End If
         If Sprache = 1 Then
-            f = "my documents\calls\"
+            f = "my documents/calls/"
         End If
         ' The note file is named after the caller, or after the number when the name is blank,
         ' plus ".pwi". Copy does not overwrite, so for an existing note the error is skipped and
@@ -560,10 +560,10 @@ Public Class Form1
         End If
 
         If Sprache = 0 Then
-            f = "my documents\anrufe\"
+            f = "my documents/anrufe/"
         End If
         If Sprache = 1 Then
-            f = "my documents\calls\"
+            f = "my documents/calls/"
         End If
         Dim y0 As Object = f & fn & ".pwi"
         System.IO.File.Copy(fn1, y0, False)
@@ -578,10 +578,10 @@ Public Class Form1
     Sub opennotes()
         Dim i, fn, j
         If Sprache = 0 Then
-            j = "my documents\anrufe\"
+            j = "my documents/anrufe/"
         End If
         If Sprache = 1 Then
-            j = "my documents\calls\"
+            j = "my documents/calls/"
         End If
         i = ListView3.SelectedIndices(0)
         ' Builds the path from the folder and the list text, which readFiles filled from datei12.
@@ -592,10 +592,10 @@ Public Class Form1
     Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
         Dim i, fn, j
         If Sprache = 0 Then
-            j = "my documents\anrufe\"
+            j = "my documents/anrufe/"
         End If
         If Sprache = 1 Then
-            j = "my documents\calls\"
+            j = "my documents/calls/"
         End If
         i = ListView3.SelectedIndices(0)
         fn = j & ListView3.Items(i).Text

@@ -20,6 +20,7 @@ Module cerun501
     Public Const HWND_TOPMOST = -1
     Public Const HWND_MOST = 0
     Public Const HWND_NOTOPMOST = -2
+    Public Const vbHourglass = 11
     Public app
     Public exe
     Public ver
@@ -46,11 +47,11 @@ Module cerun501
     Public Function datei12(ByVal dateipfad)
         On Error Resume Next
         Dim poschar, i, kontrollzaehler
-        ' The result is the lowercased text after the last backslash. For example,
-        ' "\Windows\Foo.EXE" gives "foo.exe". The final character is never tested, so a trailing
-        ' backslash stays in the result.
+        ' The result is the text after the last directory separator, in its own case. For example,
+        ' "/Windows/Foo.EXE" gives "Foo.EXE". The final character is never tested, so a trailing
+        ' separator stays in the result.
         For i = 1 To Len(dateipfad) - 1
-            If Mid$(dateipfad, i, 1) = "\" Then poschar = LCase(Mid$(dateipfad, i + 1, Len(dateipfad)))
+            If Mid$(dateipfad, i, 1) = System.IO.Path.DirectorySeparatorChar Then poschar = Mid$(dateipfad, i + 1, Len(dateipfad))
         Next
         If poschar = " " Then poschar = ""
         Return poschar
@@ -62,11 +63,12 @@ Module cerun501
         Dim reader2 As System.IO.StreamReader
         Dim mtx As String
         Dim delT As String()
-        datei2 = "My documents\call manager.txt"
+        datei2 = "my documents/call manager.txt"
         reader2 = New System.IO.StreamReader(datei2, System.Text.Encoding.Default)
         ' The first line holds the item count minus one, as written by speicherncall, so the loop
         ' reads manz + 1 lines. For example, 3 items are saved as "2" followed by three lines. An
         ' empty list is saved as -1, and the loop then never runs.
+        manz = -1
         manz = Int(reader2.ReadLine())
         For x = 0 To manz
             mtx = reader2.ReadLine
@@ -93,7 +95,7 @@ Module cerun501
         csv = lx1.Items.Count - 1
         Dim datei2
         Dim writer2 As System.IO.StreamWriter
-        datei2 = "My documents\call manager.txt"
+        datei2 = "my documents/call manager.txt"
         ' CreateText replaces the whole file, so every item must be written again.
         writer2 = System.IO.File.CreateText(datei2)
         writer2.WriteLine(csv)
@@ -197,11 +199,11 @@ Module cerun501
 
     Function apath()
         Dim a1
-        ' The directory of the running assembly, always ending in a backslash. It also overwrites
-        ' the module-level Pfad.
-        a1 = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
-        If Mid$(a1, Len(a1)) <> "\" Then
-            apath = a1 & "\"
+        ' The directory of the running assembly, always ending in a directory separator. It also
+        ' overwrites the module-level Pfad.
+        a1 = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
+        If Mid$(a1, Len(a1)) <> System.IO.Path.DirectorySeparatorChar Then
+            apath = a1 & System.IO.Path.DirectorySeparatorChar
         Else
             apath = a1
         End If
