@@ -241,6 +241,8 @@ Public Class Form1
             Else
                 anrufen2()
             End If
+            ' Handled keeps the list's own KeyDown from calling a second time.
+            e.Handled = True
         End If
 
     End Sub
