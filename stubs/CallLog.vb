@@ -22,7 +22,6 @@ Namespace OpenNETCF.Phone
             If Not System.IO.File.Exists("calllog.txt") Then Return
             For Each line As String In System.IO.File.ReadAllLines("calllog.txt")
                 Dim fields() As String = line.Split(";"c)
-                If fields.Length < 3 Then Continue For
                 Dim entry As New CallLogEntry
                 entry.CallType = CType(CInt(fields(0)), CallType)
                 entry.Name = fields(1)
