@@ -298,7 +298,9 @@ Public Class Form1
         If r = vbNo Then
             Return
         End If
-        ' Removes only the first selected row, then saves the list.
+        ' Removes only the first selected row, then saves the list. Without a selection it does
+        ' nothing.
+        If ListView1.SelectedIndices.Count = 0 Then Return
         i = ListView1.SelectedIndices(0)
         ListView1.Items.RemoveAt(i)
         speicherncall()
@@ -514,6 +516,7 @@ Public Class Form1
     Private Sub MenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
         On Error Resume Next
         Dim i, fn, fn1, f
+        If ListView1.SelectedIndices.Count = 0 Then Return
         i = ListView1.SelectedIndices(0)
         fn = ListView1.Items(i).Text
         If fn = "" Then
@@ -549,6 +552,7 @@ Public Class Form1
     Private Sub MenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
         On Error Resume Next
         Dim i, fn, fn1, f
+        If ListView2.SelectedIndices.Count = 0 Then Return
         i = ListView2.SelectedIndices(0)
         fn = ListView2.Items(i).Text
         If fn = "" Then
@@ -585,6 +589,7 @@ Public Class Form1
         If Sprache = 1 Then
             j = "my documents/calls/"
         End If
+        If ListView3.SelectedIndices.Count = 0 Then Return
         i = ListView3.SelectedIndices(0)
         ' Builds the path from the folder and the list text, which readFiles filled from datei12.
         fn = j & ListView3.Items(i).Text
@@ -599,6 +604,7 @@ Public Class Form1
         If Sprache = 1 Then
             j = "my documents/calls/"
         End If
+        If ListView3.SelectedIndices.Count = 0 Then Return
         i = ListView3.SelectedIndices(0)
         fn = j & ListView3.Items(i).Text
         Dim r
@@ -631,6 +637,7 @@ Public Class Form1
         Dim number As String
         Dim i
         Dim newitem As ListViewItem
+        If ListView2.SelectedIndices.Count = 0 Then Return
         i = ListView2.SelectedIndices(0)
         name = ListView2.Items(i).Text
         number = ListView2.Items(i).SubItems(1).Text

@@ -67,12 +67,14 @@ Module cerun501
         reader2 = New System.IO.StreamReader(datei2, System.Text.Encoding.Default)
         ' The first line holds the item count minus one, as written by speicherncall, so the loop
         ' reads manz + 1 lines. For example, 3 items are saved as "2" followed by three lines. An
-        ' empty list is saved as -1, and the loop then never runs.
+        ' empty list is saved as -1, and the loop then never runs. A missing line, or one with
+        ' fewer than three fields, adds no row.
         manz = -1
         manz = Int(reader2.ReadLine())
         For x = 0 To manz
             mtx = reader2.ReadLine
             delT = mtx.Split(";".ToCharArray)
+            If mtx Is Nothing OrElse UBound(delT) < 2 Then Continue For
             Dim lvi As New ListViewItem
             lx1.Items.Add(lvi)
             lvi.Text = delT(0)

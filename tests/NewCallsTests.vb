@@ -14,6 +14,9 @@ Public Class NewCallsTests
         Assert.Equal({"Anna;+49 (30) 12,@0", ";0171 5550101@1", "Max;040 998877@2"}, Rows(Manager.ListView2))
         Assert.Equal({"Bert;030 111;0@3", "Carla;040 222;1@4"}, Rows(Manager.ListView1))
         Assert.Equal("New Calls", Manager.TabPage1.Text)
+        Manager.Dispose()
+        Start("2" & vbLf & "Bert;030 111;0" & vbLf & vbLf)
+        Assert.Equal({"Bert;030 111;0@3"}, Rows(Manager.ListView1))
     End Sub
 
     <Fact>
@@ -40,6 +43,8 @@ Public Class NewCallsTests
     <Fact>
     Public Sub AddToNewCallsPutsTheCallFirstWithPlaceholderForBlankName()
         Start(Saved)
+        Manager.MenuItem33.PerformClick()
+        Assert.Equal(2, Manager.ListView1.Items.Count)
         SelectRow(Manager.ListView2, 1)
         Manager.MenuItem33.PerformClick()
         Assert.Equal({"unknow;0171 5550101;0@3", "Bert;030 111;0@3", "Carla;040 222;1@4"}, Rows(Manager.ListView1))
@@ -60,6 +65,8 @@ Public Class NewCallsTests
     <Fact>
     Public Sub DeleteEntryOnlyAfterYes()
         Start(Saved)
+        ClickAnswering(Manager.MenuItem14, DialogResult.Yes)
+        Assert.Equal(2, Manager.ListView1.Items.Count)
         SelectRow(Manager.ListView1, 0)
         ClickAnswering(Manager.MenuItem14, DialogResult.No)
         Assert.Equal(2, Manager.ListView1.Items.Count)
