@@ -484,7 +484,7 @@ Public Class Form1
         End If
         ListView3.Items.Clear()
         Me.Refresh()
-        mouse(11)
+        mouse(vbHourglass)
         ' Creating the folder first means GetFiles does not fail on the first run, when no note
         ' exists yet.
         System.IO.Directory.CreateDirectory(j)
