@@ -126,14 +126,14 @@ Public Class Form1
             ' icon, or -1 for the first entry.
             [ctype] = -1
             [ctype] = calllog.Item(i).CallType
-            ' Maps CallType 1, 0 and 2 to icons 0, 1 and 2 in ImageList1.
-            If [ctype] = CType(1, OpenNETCF.Phone.CallType) Then
+            ' Maps Incoming, Missed and Outgoing to icons 0, 1 and 2 in ImageList1.
+            If [ctype] = OpenNETCF.Phone.CallType.Incoming Then
                 h = 0
             End If
-            If [ctype] = CType(0, OpenNETCF.Phone.CallType) Then
+            If [ctype] = OpenNETCF.Phone.CallType.Missed Then
                 h = 1
             End If
-            If [ctype] = CType(2, OpenNETCF.Phone.CallType) Then
+            If [ctype] = OpenNETCF.Phone.CallType.Outgoing Then
                 h = 2
             End If
             Dim name As String = ""
