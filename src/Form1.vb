@@ -540,9 +540,9 @@ Public Class Form1
         ' The note file is named after the caller, or after the number when the name is blank,
         ' plus ".pwi". Copy does not overwrite, so for an existing note the error is skipped and
         ' shellY opens the existing file unchanged.
-        Dim y0 As Object = f & fn & ".pwi"
-        System.IO.File.Copy(fn1, y0, False)
-        shellY(CStr(y0))
+        Dim notefile As String = f & fn & ".pwi"
+        System.IO.File.Copy(fn1, notefile, False)
+        shellY(notefile)
         ' Waits 3 s after starting the note before rereading the folder, so the new file appears
         ' in the Notes list.
         Sleep(3000)
@@ -571,9 +571,9 @@ Public Class Form1
         If Sprache = 1 Then
             f = "my documents/calls/"
         End If
-        Dim y0 As Object = f & fn & ".pwi"
-        System.IO.File.Copy(fn1, y0, False)
-        shellY(CStr(y0))
+        Dim notefile As String = f & fn & ".pwi"
+        System.IO.File.Copy(fn1, notefile, False)
+        shellY(notefile)
         Sleep(3000)
         readFiles()
     End Sub
@@ -593,7 +593,7 @@ Public Class Form1
         i = ListView3.SelectedIndices(0)
         ' Builds the path from the folder and the list text, which readFiles filled from datei12.
         fn = j & ListView3.Items(i).Text
-        shellY(CStr(fn))
+        shellY(fn)
     End Sub
 
     Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
